@@ -35,7 +35,7 @@ public static class ANAF
 
 
             var lorsadexRest = new lorsadexRestClient();
-            lorsadexRest.EndPoint = "https://webservicesp.anaf.ro/PlatitorTvaRest/api/v4/ws/tva";
+            lorsadexRest.EndPoint = Environment.GetEnvironmentVariable("ANAF_TVA_URL") ?? "https://webservicesp.anaf.ro/PlatitorTvaRest/api/v4/ws/tva";
             lorsadexRest.Method = HttpVerb.POST;
             lorsadexRest.PostData = jsonWithCUIs;
             string responseLORSADEXRest = lorsadexRest.MakeRequest();
