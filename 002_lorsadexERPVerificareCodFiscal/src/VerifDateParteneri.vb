@@ -78,7 +78,12 @@ Public Class VerifDateParteneri
     End Property
     Public ReadOnly Property CodPostal() As String
         Get
-            CodPostal = LorsadexVerifCF1.CodFiscal
+            CodPostal = LorsadexVerifCF1.CodPostal
+        End Get
+    End Property
+    Public ReadOnly Property CodFiscal() As String
+        Get
+            CodFiscal = LorsadexVerifCF1.CodFiscal
         End Get
     End Property
     Public ReadOnly Property Cancel() As Boolean

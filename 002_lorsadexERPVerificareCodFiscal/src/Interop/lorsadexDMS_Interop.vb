@@ -112,7 +112,7 @@ Me.RegisterFormInstance()
    Public ReadOnly Property CodFiscal() As String
       Get
          With CType(Me.FormInstance, VerifDateParteneri)
-            Return .CodPostal
+            Return .CodFiscal
          End With
       End Get
     End Property
