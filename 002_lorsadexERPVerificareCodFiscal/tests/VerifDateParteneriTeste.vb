@@ -1,5 +1,3 @@
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The dialog as the ERP drives it: through the COM proxy lorsadexDMS_Interop.
 ''' </summary>
