@@ -50,7 +50,7 @@ public static class ANAF
                 DataContractJsonSerializer ser = new DataContractJsonSerializer(typeof(ANAFResponse));
                 var data = (ANAFResponse)ser.ReadObject(stream1);
 
-                foreach (var foo in data.found)
+                foreach (var foo in data.found ?? new List<Found>())
                 {
                     result.Add(foo);
                 }

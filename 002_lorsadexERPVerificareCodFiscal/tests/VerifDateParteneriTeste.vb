@@ -88,6 +88,7 @@ Public Class VerifDateParteneriTeste
         Next
         Assert.Equal("", proxy.DenumirePartener & proxy.CodPostal & proxy.CodFiscal)
         Assert.Equal("RO18547290", Camp(forma, "txtCodFiscal").Text)
+        Assert.Null(CType(Camp(forma, "webBrowser1"), WebBrowser).ObjectForScripting)
     End Sub
 
 End Class

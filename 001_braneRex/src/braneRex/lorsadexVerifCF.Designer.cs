@@ -81,7 +81,7 @@ namespace braneRex
                     this.FinalizareCitire = false;
                     this.t = System.DateTime.Now;
                     string html = "<html> <head>  <script src=\"https://code.jquery.com/jquery-1.9.1.min.js\"></script> <script> $( window ).load(function () {  var frm = document.getElementById(\"mFinante\"); frm.submit(); }); </script>  </head> <body><form name=\"codfiscalForm\" method=\"POST\" action=\"http://www.mfinante.ro/infocodfiscal.html\" id=\"mFinante\" visible=\"false\"><input type=\"hidden\" name=\"pagina\" value=\"domenii\"><input name=\"cod\" class=\"form2\" value=\"" + WebUtility.HtmlEncode(CodFiscal) + "\">&nbsp; &nbsp;<input name=\"B1\" type=\"submit\" class=\"form1\" value=\"VIZUALIZARE\"></form></body></html>";
-                    this.webBrowser1.ObjectForScripting = this;
+                    this.webBrowser1.ObjectForScripting = null;
                     this.webBrowser1.ScriptErrorsSuppressed = true;
                     this.webBrowser1.DocumentText = html;
                 }
@@ -194,6 +194,7 @@ namespace braneRex
                                 {
                                     if(item.cui.ToString() != CNP_CUI)
                                     {
+                                        this.InitCodFiscal();
                                         this.txtDenumire.Text = "";
                                         this.txtAdresa.Text = "";
                                         this.txtLocalitate.Text = "";
@@ -248,7 +249,7 @@ namespace braneRex
         public void InitMe(string cnnSTR)
         {          
             this.webBrowser1.Visible = true;
-            this.webBrowser1.ObjectForScripting = this;
+            this.webBrowser1.ObjectForScripting = null;
             this.mvar_cnnSTR = cnnSTR;
         }
 
@@ -257,7 +258,7 @@ namespace braneRex
             try
             {
                 this.webBrowser1.ScriptErrorsSuppressed = true;
-                this.webBrowser1.ObjectForScripting = this;
+                this.webBrowser1.ObjectForScripting = null;
                 this.webBrowser1.Navigate("http://www.mfinante.ro/infocodfiscal.html");
             }
             catch (Exception exception)
@@ -269,9 +270,10 @@ namespace braneRex
 
         private void cmdUpdateParteneri_Click(object sender, EventArgs e)
         {
+            SqlConnection connection = null;
             try
             {
-                SqlConnection connection = new SqlConnection(this.mvar_cnnSTR);
+                connection = new SqlConnection(this.mvar_cnnSTR);
                 connection.Open();
                 string cmdText = " select IdPartener, CodFiscal " +
                     " from ap_parteneri (nolock)" +
@@ -327,8 +329,13 @@ namespace braneRex
                 connection.Close();
                 connection.Dispose();
             }
-            catch (Exception)
+            catch (Exception exception)
             {
+                MessageBox.Show(this, exception.Message, "Data partener", MessageBoxButtons.OK);
+            }
+            finally
+            {
+                if (connection != null) connection.Dispose();
             }
         }
 
