@@ -12,8 +12,7 @@ public static class ANAF
     public static IEnumerable GETInformationFromANAF(string sListaCUI, DateTime DataVerificare)
     {
         List<Found> result = new List<Found>();
-        string a = sListaCUI.ToString();
-        string[] Lcui = a.Split(',');
+        string[] Lcui = sListaCUI.Split(',');
         
 
         string jsonWithCUIs;
@@ -24,7 +23,7 @@ public static class ANAF
             jsonWithCUIs = "";
             foreach (string sCUI in Lcui)
             {
-                jsonWithCUIs = jsonWithCUIs + string.Format("{{'cui': {1}, 'data':'{0}'}}", sData, sCUI) + ","; ;
+                jsonWithCUIs = jsonWithCUIs + string.Format("{{'cui': {1}, 'data':'{0}'}}", sData, sCUI) + ",";
 
             }
 
@@ -50,9 +49,9 @@ public static class ANAF
                 DataContractJsonSerializer ser = new DataContractJsonSerializer(typeof(ANAFResponse));
                 var data = (ANAFResponse)ser.ReadObject(stream1);
 
-                foreach (var foo in data.found ?? new List<Found>())
+                foreach (var gasit in data.found ?? new List<Found>())
                 {
-                    result.Add(foo);
+                    result.Add(gasit);
                 }
             }
 
@@ -73,32 +72,32 @@ public static class ANAF
         out SqlString dataInceputSplitTVA, out SqlString dataAnulareSplitTVA, out SqlBoolean statusSplitTVA, out SqlString iban)
     {
        
-        Found fResult = ((Found)resultObj);
+        Found fResult = (Found)resultObj;
 
         cui = SqlInt32.Parse(fResult.cui.ToString());
-        data = (SqlString)fResult.data;
-        denumire = (SqlString)fResult.denumire;
-        adresa = (SqlString)fResult.adresa;
+        data = fResult.data;
+        denumire = fResult.denumire;
+        adresa = fResult.adresa;
         scpTVA = SqlBoolean.Parse(fResult.scpTVA.ToString());
-        data_inceput_ScpTVA = (SqlString)fResult.data_inceput_ScpTVA;
-        data_sfarsit_ScpTVA = (SqlString)fResult.data_sfarsit_ScpTVA;
-        data_anul_imp_ScpTVA = (SqlString)fResult.data_anul_imp_ScpTVA;
-        mesaj_ScpTVA = (SqlString)fResult.mesaj_ScpTVA;
-        dataInceputTvaInc = (SqlString)fResult.dataInceputTvaInc;
-        dataSfarsitTvaInc = (SqlString)fResult.dataSfarsitTvaInc;
-        dataActualizareTvaInc = (SqlString)fResult.dataActualizareTvaInc;
-        dataPublicareTvaInc = (SqlString)fResult.dataPublicareTvaInc;
-        tipActTvaInc = (SqlString)fResult.tipActTvaInc;
+        data_inceput_ScpTVA = fResult.data_inceput_ScpTVA;
+        data_sfarsit_ScpTVA = fResult.data_sfarsit_ScpTVA;
+        data_anul_imp_ScpTVA = fResult.data_anul_imp_ScpTVA;
+        mesaj_ScpTVA = fResult.mesaj_ScpTVA;
+        dataInceputTvaInc = fResult.dataInceputTvaInc;
+        dataSfarsitTvaInc = fResult.dataSfarsitTvaInc;
+        dataActualizareTvaInc = fResult.dataActualizareTvaInc;
+        dataPublicareTvaInc = fResult.dataPublicareTvaInc;
+        tipActTvaInc = fResult.tipActTvaInc;
         statusTvaIncasare = SqlBoolean.Parse(fResult.statusTvaIncasare.ToString());
-        dataInactivare = (SqlString)fResult.dataInactivare;
-        dataReactivare = (SqlString)fResult.dataReactivare;
-        dataPublicare = (SqlString)fResult.dataPublicare;
-        dataRadiere = (SqlString)fResult.dataRadiere;
+        dataInactivare = fResult.dataInactivare;
+        dataReactivare = fResult.dataReactivare;
+        dataPublicare = fResult.dataPublicare;
+        dataRadiere = fResult.dataRadiere;
         statusInactivi = SqlBoolean.Parse(fResult.statusInactivi.ToString());
-        dataInceputSplitTVA = (SqlString)fResult.dataInceputSplitTVA;
-        dataAnulareSplitTVA = (SqlString)fResult.dataAnulareSplitTVA;
+        dataInceputSplitTVA = fResult.dataInceputSplitTVA;
+        dataAnulareSplitTVA = fResult.dataAnulareSplitTVA;
         statusSplitTVA = SqlBoolean.Parse(fResult.statusSplitTVA.ToString());
-        iban = (SqlString)fResult.iban;
+        iban = fResult.iban;
 
     }
 
