@@ -20,7 +20,6 @@ namespace braneRex
     {
         public delegate void FormEvents();
 
-        // Methods
         public event FormEvents CloseMe;
 
         public event FormEvents PreluareDate;
@@ -43,7 +42,7 @@ namespace braneRex
 
         public static string CleanString(string sText)
         {
-            return braneRex.lorsadexVerifCF.fileNameCleaner.Replace(sText, "").Replace("&nbsp;", " ").Trim();
+            return textCleaner.Replace(sText, "").Replace("&nbsp;", " ").Trim();
         }
 
         private void InitCodFiscal()
@@ -79,7 +78,7 @@ namespace braneRex
                 try
                 {
                     this.FinalizareCitire = false;
-                    this.t = System.DateTime.Now;
+                    this.inceputCitire = System.DateTime.Now;
                     string html = "<html> <head>  <script src=\"https://code.jquery.com/jquery-1.9.1.min.js\"></script> <script> $( window ).load(function () {  var frm = document.getElementById(\"mFinante\"); frm.submit(); }); </script>  </head> <body><form name=\"codfiscalForm\" method=\"POST\" action=\"http://www.mfinante.ro/infocodfiscal.html\" id=\"mFinante\" visible=\"false\"><input type=\"hidden\" name=\"pagina\" value=\"domenii\"><input name=\"cod\" class=\"form2\" value=\"" + WebUtility.HtmlEncode(CodFiscal) + "\">&nbsp; &nbsp;<input name=\"B1\" type=\"submit\" class=\"form1\" value=\"VIZUALIZARE\"></form></body></html>";
                     this.webBrowser1.ObjectForScripting = null;
                     this.webBrowser1.ScriptErrorsSuppressed = true;
@@ -94,7 +93,7 @@ namespace braneRex
 
         private void webBrowser1_DocumentCompleted(object sender, WebBrowserDocumentCompletedEventArgs e)
         {
-            if (!(this.webBrowser1.Url == new Uri(this.URL_MFinante)))
+            if (this.webBrowser1.Url != new Uri(this.URL_MFinante))
             {
                 if (this.webBrowser1.Url == new Uri("http://www.mfinante.ro/infocodfiscal.html"))
                 {
@@ -108,8 +107,7 @@ namespace braneRex
                         }
                         else
                         {
-                            string value = "Denumire platitor:</font></td>";
-                            num = text.IndexOf(value);
+                            num = text.IndexOf("Denumire platitor:</font></td>");
                             if (num != -1)
                             {
                                 text = text.Substring(num);
@@ -122,10 +120,9 @@ namespace braneRex
                                 text = text.Substring(num);
                                 num = text.IndexOf("</font>");
                                 this.Adresa = text.Substring(0, num);
-                                int num2 = 0;
-                                num2 = this.Adresa.LastIndexOf("&nbsp;&nbsp;");
+                                int num2 = this.Adresa.LastIndexOf("&nbsp;&nbsp;");
                                 this.Localitate = this.Adresa.Substring(num2);
-                                if (braneRex.lorsadexVerifCF.CleanString(this.Localitate.Trim()) == "")
+                                if (CleanString(this.Localitate.Trim()) == "")
                                 {
                                     this.Adresa = this.Adresa.Substring(0, this.Adresa.Length - this.Localitate.Length);
                                     num2 = this.Adresa.LastIndexOf("&nbsp;&nbsp;");
@@ -165,16 +162,16 @@ namespace braneRex
                                 num = text.IndexOf("</font>");
                                 this.DataTVA = text.Substring(0, num);
                                 text = text.Substring(num);
-                                this.Partener = braneRex.lorsadexVerifCF.CleanString(this.Partener);
-                                this.Adresa = braneRex.lorsadexVerifCF.CleanString(this.Adresa);
-                                this.Localitate = braneRex.lorsadexVerifCF.CleanString(this.Localitate.Trim());
-                                this.Judet = braneRex.lorsadexVerifCF.CleanString(this.Judet.Trim());
-                                this.RegCom = braneRex.lorsadexVerifCF.CleanString(this.RegCom);
-                                this.CodPostal = braneRex.lorsadexVerifCF.CleanString(this.CodPostal.Trim());
-                                this.Telefon = braneRex.lorsadexVerifCF.CleanString(this.Telefon.Trim());
-                                this.Fax = braneRex.lorsadexVerifCF.CleanString(this.Fax.Trim());
-                                this.DataTVA = braneRex.lorsadexVerifCF.CleanString(this.DataTVA.Trim());
-                                this.CodFiscal = braneRex.lorsadexVerifCF.CleanString(this.txtCodFiscal.Text);
+                                this.Partener = CleanString(this.Partener);
+                                this.Adresa = CleanString(this.Adresa);
+                                this.Localitate = CleanString(this.Localitate.Trim());
+                                this.Judet = CleanString(this.Judet.Trim());
+                                this.RegCom = CleanString(this.RegCom);
+                                this.CodPostal = CleanString(this.CodPostal.Trim());
+                                this.Telefon = CleanString(this.Telefon.Trim());
+                                this.Fax = CleanString(this.Fax.Trim());
+                                this.DataTVA = CleanString(this.DataTVA.Trim());
+                                this.CodFiscal = CleanString(this.txtCodFiscal.Text);
                                 this.txtDenumire.Text = this.Partener;
                                 this.txtAdresa.Text = this.Adresa;
                                 this.txtLocalitate.Text = this.Localitate;
@@ -188,7 +185,7 @@ namespace braneRex
                                 Application.DoEvents();
                                 Thread.Sleep(1000);
                                 this.FinalizareCitire = true;
-                                string CNP_CUI = (this.txtCodFiscal.Text.ToUpper()).Replace("RO", "");
+                                string CNP_CUI = this.txtCodFiscal.Text.ToUpper().Replace("RO", "");
                                 IEnumerable elements = ANAF.GETInformationFromANAF(CNP_CUI, System.DateTime.Now);
                                 foreach (Found item in elements)
                                 {
@@ -210,15 +207,12 @@ namespace braneRex
                                 this.cmdPreluare.Focus();
                             }
                         }
-                        return;
                     }
                     catch (Exception exception)
                     {
                         MessageBox.Show(this, exception.Message, "Data partener", MessageBoxButtons.OK);
                     }
-                    return;
                 }
-                return;
             }
 
         }
@@ -295,7 +289,7 @@ namespace braneRex
 
                     this.txtCodFiscal.Text = CodFiscal;
                     this.VerificareCodFiscal(this.txtCodFiscal.Text);
-                    while ((System.DateTime.Now - this.t).TotalMinutes < 0.5 && !FinalizareCitire)
+                    while ((System.DateTime.Now - this.inceputCitire).TotalMinutes < 0.5 && !FinalizareCitire)
                     {
                         Application.DoEvents();
                     }
@@ -323,7 +317,7 @@ namespace braneRex
                     {
                         FinalizareCitire = true;                      
                     }
-                    t = System.DateTime.Now;                    
+                    inceputCitire = System.DateTime.Now;                    
                 }
                 adapter.Dispose();
                 connection.Close();
@@ -754,11 +748,11 @@ namespace braneRex
         public string CodFiscal = "";
 
         private string URL_MFinante = "http://www.mfinante.ro/agenticod.html?pagina=domenii";
-        private static string fileNameCleanerExpression = "[\r\n\t]";
-        private static Regex fileNameCleaner = new Regex(fileNameCleanerExpression, RegexOptions.Compiled);
+        private static string textCleanerExpression = "[\r\n\t]";
+        private static Regex textCleaner = new Regex(textCleanerExpression, RegexOptions.Compiled);
         
         private bool FinalizareCitire;
-        private DateTime t;
+        private DateTime inceputCitire;
         private string mvar_cnnSTR;
         private IContainer components;
 
