@@ -99,7 +99,7 @@ Public Class VerifDateParteneri
         Me.Hide()
     End Sub
 
-    Private Sub LorsadexVerifCF2_PreluareDate() Handles LorsadexVerifCF1.PreluareDate
+    Private Sub LorsadexVerifCF1_PreluareDate() Handles LorsadexVerifCF1.PreluareDate
         ' The only place that clears Cancel.
         mvarCancel = False
         Me.Hide()
